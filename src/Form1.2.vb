@@ -103,7 +103,8 @@ Partial Public Class Form1
                 Линия_из_Файла = SR.ReadLine 'верхняя строка текстового документа
                 ' The extra ReadLine passes the following line to the destination check below, so
                 ' a destination AP line placed directly after the departure one is still seen.
-                If Линия_из_Файла.StartsWith("AP;" & DepartureID) Then Массив = Линия_из_Файла.Split(";") : DepartureAP = Массив(2) : Линия_из_Файла = SR.ReadLine 'Читаем аэропорт вылета
+                ' The departure AP line also ends the destination's run of RW lines.
+                If Линия_из_Файла.StartsWith("AP;" & DepartureID) Then оба_аэропорта_найдены = False : Массив = Линия_из_Файла.Split(";") : DepartureAP = Массив(2) : Линия_из_Файла = SR.ReadLine 'Читаем аэропорт вылета
                 ' Reading the next line here lets the RW check below see the first runway line in
                 ' the same pass. Only the unbroken run of RW lines right after the destination AP
                 ' line is kept; the first other line clears the flag.
@@ -226,7 +227,7 @@ Partial Public Class Form1
             Табличка_Подпись_точки_план_полета(Graphic, счетчик_координат + 1, Waypoint(счетчик_координат), Точка_долгота_относительная, Точка_широта_относительная)
         Next
         ' The file name is the same every run, so the previous map is replaced.
-        Bitmap_точки.Save(Appfolder & "\0.png")
+        Bitmap_точки.Save((Appfolder & "\0.png").Replace("\"c, IO.Path.DirectorySeparatorChar))
     End Sub
     Sub Создание_картинки_полосы_на_компасе()
         Dim Graphic As Graphics
@@ -266,7 +267,7 @@ Partial Public Class Form1
         ' image is 22 by 22 pixels.
         Graphic.TranslateTransform(-11, -11)
         Graphic.DrawImage(Указатель_Орентации, 0, 0)
-        РамкаРамка.Save(Appfolder & "\Runways" & Номер & ".png")
+        РамкаРамка.Save((Appfolder & "\Runways" & Номер & ".png").Replace("\"c, IO.Path.DirectorySeparatorChar))
     End Sub
 
 End Class

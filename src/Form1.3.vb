@@ -376,7 +376,7 @@ Partial Public Class Form1
         Табличка_Подпись_точки(Гр, Cтартовый_Порядковый_номер_ППМ & "." & Waypoint(wp - 1), НОВЫЕ_РАСТРОВЫЕ_Х, НОВЫЕ_РАСТРОВЫЕ_У)
         ' The file name depends only on the runway index, so each call for the same runway writes
         ' to the same file.
-        img.Save(Appfolder & "\" & порядковый_номер_полосы & ".png")
+        img.Save((Appfolder & "\" & порядковый_номер_полосы & ".png").Replace("\"c, IO.Path.DirectorySeparatorChar))
 
     End Sub
 

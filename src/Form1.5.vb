@@ -282,7 +282,7 @@ p  {text-align=justify;}
         OpenFileDialog3.FileName = "ARPT_RWY.dat"
         ' Cancel leaves the stored database path unchanged.
         If Me.OpenFileDialog3.ShowDialog = Windows.Forms.DialogResult.Cancel Then Exit Sub
-        TextBox_LM.Text = OpenFileDialog3.FileName
+        TextBox_NAV_DATA.Text = OpenFileDialog3.FileName
         файл_NAV_DATA = OpenFileDialog3.FileName
         Button_Сохранить.Enabled = True
     End Sub
@@ -369,10 +369,15 @@ p  {text-align=justify;}
     End Sub
 
     Private Sub LinkLabel1_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel1.LinkClicked
-        System.Diagnostics.Process.Start("http://fuelplanner.com")
+        ' Mono under Linux does not hand a URL to a browser itself; xdg-open does.
+        If Environment.OSVersion.Platform = PlatformID.Unix Then
+            System.Diagnostics.Process.Start("xdg-open", "http://fuelplanner.com")
+        Else
+            System.Diagnostics.Process.Start("http://fuelplanner.com")
+        End If
     End Sub
 
-    Private Sub LinkLabel2_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel2.LinkClicked
+    Private Sub LinkLabel2_LinkClicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LinkLabel2.LinkClicked, Button2.Click
         If File.Exists(LoadManager_path) Then
             ' The path is quoted so folders with spaces still start correctly.
             Shell("""" & LoadManager_path & """", AppWinStyle.Hide)
