@@ -11,7 +11,6 @@ Partial Public Class Form1
         Запись_из_ресурса("help.htm", My.Resources.help)
         Запись_из_ресурса("b707_ref.htm", My.Resources.b707_ref)
         файл_NAV_DATA = Appfolder & "\ARPT_RWY.dat"
-        Путь_к_планам = ""
 
         ' Те же записи и типы, что пишет обновление_файла_конфига.
         If File.Exists(файл_конфига) Then
