@@ -12,7 +12,7 @@ Partial Public Class Form1
         ' wp is not reset, so a second call appends after the earlier waypoints.
         If IO.File.Exists(PLN) Then
             ' Encoding.Default is the system ANSI code page.
-            Dim SR As New IO.StreamReader(PLN, System.Text.Encoding.Default)
+            Using SR As New IO.StreamReader(PLN, System.Text.Encoding.Default)
             Do While SR.Peek <> -1
                 Линия_из_Файла = SR.ReadLine 'верхняя строка текстового документа
                 If InStr(Линия_из_Файла, "<FPType>") <> 0 Then FPType = xml_значение(Линия_из_Файла, "FPType") 'Тип плана полета (IFR или что там)
@@ -37,7 +37,7 @@ Partial Public Class Form1
                 If InStr(Линия_из_Файла, "<ICAOIdent>") <> 0 Then Waypoint(wp) = xml_значение(Линия_из_Файла, "ICAOIdent") : wp = wp + 1 'прочитали имя точки и увеличили счётчик на 1
 
             Loop
-            SR.Close()
+            End Using
 
         End If
 
@@ -64,7 +64,7 @@ Partial Public Class Form1
     Sub Читаем_PPT_NDB()
         Dim Файл_PPT_NDB As String = Appfolder & "\PTT_NDB.dat"
         If IO.File.Exists(Файл_PPT_NDB) Then
-            Dim SR As New IO.StreamReader(Файл_PPT_NDB)
+            Using SR As New IO.StreamReader(Файл_PPT_NDB)
             Dim строка As String
             Dim Массив() As String
             Количество_NDB = 0
@@ -85,7 +85,7 @@ Partial Public Class Form1
                     Количество_NDB = Количество_NDB + 1
                 End If
             Loop
-            SR.Close()
+            End Using
         End If
     End Sub
     Sub Читаем_ARPT_RWY() 'читаем NAVDATA - файл xplane на предмет аэропортов. Сначала код нашего аэропорта, затем код аэропорта прибытия, полосы аэропорта прибытия (при их наличии). 
@@ -95,7 +95,7 @@ Partial Public Class Form1
         Dim оба_аэропорта_найдены As Boolean
 
         If IO.File.Exists(файл_NAV_DATA) Then
-            Dim SR As New IO.StreamReader(файл_NAV_DATA)
+            Using SR As New IO.StreamReader(файл_NAV_DATA)
             ' These texts stay if an airport code is not found in the file.
             DepartureAP = "НЕТ ДАННЫХ"
             DestinationAP = "НЕТ ДАННЫХ"
@@ -104,11 +104,11 @@ Partial Public Class Form1
                 ' The extra ReadLine passes the following line to the destination check below, so
                 ' a destination AP line placed directly after the departure one is still seen.
                 ' The departure AP line also ends the destination's run of RW lines.
-                If Линия_из_Файла.StartsWith("AP;" & DepartureID) Then оба_аэропорта_найдены = False : Массив = Линия_из_Файла.Split(";") : DepartureAP = Массив(2) : Линия_из_Файла = SR.ReadLine 'Читаем аэропорт вылета
+                If Линия_из_Файла.StartsWith("AP;" & DepartureID) Then оба_аэропорта_найдены = False : Массив = Линия_из_Файла.Split(";") : DepartureAP = Массив(2) : Линия_из_Файла = If(SR.ReadLine, "") 'Читаем аэропорт вылета
                 ' Reading the next line here lets the RW check below see the first runway line in
                 ' the same pass. Only the unbroken run of RW lines right after the destination AP
                 ' line is kept; the first other line clears the flag.
-                If Линия_из_Файла.StartsWith("AP;" & DestinationID) Then оба_аэропорта_найдены = True : Массив = Линия_из_Файла.Split(";") : DestinationAP = Массив(2) : Линия_из_Файла = SR.ReadLine 'Читаем аэропорт назначения
+                If Линия_из_Файла.StartsWith("AP;" & DestinationID) Then оба_аэропорта_найдены = True : Массив = Линия_из_Файла.Split(";") : DestinationAP = Массив(2) : Линия_из_Файла = If(SR.ReadLine, "") 'Читаем аэропорт назначения
                 If оба_аэропорта_найдены = True Then 'если прочитали оба аэропорта, то читаем полосы. Увеличиваем на 1 переменную "количество_полос". Изменяем при чтении полосы, массивы: номер_полосы(), Широта_торца_полосы(), Долгота_торца_полосы(), частота_ИЛС_полосы(). Все это для аэропорта прибытия.
                     ' ILS frequency is divided by 100 (10950 gives 109.5) and length is converted
                     ' from feet to metres (10000 ft gives 3048 m). количество_полос is not reset
@@ -124,7 +124,7 @@ Partial Public Class Form1
                     End If
                 End If
             Loop
-            SR.Close()
+            End Using
         End If
     End Sub
 
@@ -228,6 +228,9 @@ Partial Public Class Form1
         Next
         ' The file name is the same every run, so the previous map is replaced.
         Bitmap_точки.Save((Appfolder & "\0.png").Replace("\"c, IO.Path.DirectorySeparatorChar))
+        Halfpipe_точки.Dispose()
+        Graphic.Dispose()
+        Bitmap_точки.Dispose()
     End Sub
     Sub Создание_картинки_полосы_на_компасе()
         Dim Graphic As Graphics
@@ -268,6 +271,11 @@ Partial Public Class Form1
         Graphic.TranslateTransform(-11, -11)
         Graphic.DrawImage(Указатель_Орентации, 0, 0)
         РамкаРамка.Save((Appfolder & "\Runways" & Номер & ".png").Replace("\"c, IO.Path.DirectorySeparatorChar))
+        Graphic.Dispose()
+        Компас.Dispose()
+        Рамка_Взлетной_Полосы.Dispose()
+        Указатель_Орентации.Dispose()
+        РамкаРамка.Dispose()
     End Sub
 
 End Class

@@ -110,6 +110,9 @@ Partial Public Class Form1
         Dim MIN_DA As Double
         ' Despite its name, MIN_DA ends as the largest DA and is never below 0.
         MIN_DA = 0
+        If DA_TOD >= MIN_DA Then
+            MIN_DA = DA_TOD
+        End If
         If DA_1th >= MIN_DA Then
             MIN_DA = DA_1th
         End If
@@ -146,6 +149,9 @@ Partial Public Class Form1
         End If
         If dO_2B >= Max_dO Then
             Max_dO = dO_2B
+        End If
+        If dO_TOD >= Max_dO Then
+            Max_dO = dO_TOD
         End If
         If Расстояние_больше Then
             If dO_1B >= Max_dO Then
@@ -377,6 +383,10 @@ Partial Public Class Form1
         ' The file name depends only on the runway index, so each call for the same runway writes
         ' to the same file.
         img.Save((Appfolder & "\" & порядковый_номер_полосы & ".png").Replace("\"c, IO.Path.DirectorySeparatorChar))
+        СИНИЕ_перо.Dispose()
+        СЕРОЕ_перо.Dispose()
+        Гр.Dispose()
+        img.Dispose()
 
     End Sub
 
@@ -414,6 +424,8 @@ Partial Public Class Form1
         Гр.FillRectangle(перо_Цвет1, X, Y, расчет_ширины_таблички, 15)
         Гр.DrawRectangle(Pens.Brown, X, Y, расчет_ширины_таблички, 15)
         Гр.DrawString(Номер & "." & Название, шрифт_СИТИ, Brushes.Black, X + 2, Y)
+        перо_Цвет1.Dispose()
+        шрифт_СИТИ.Dispose()
     End Sub
     'процедура табличка точки пометка точки и полоса подхода
     Public Sub Табличка_Подпись_точки(ByVal Гр As System.Drawing.Graphics, ByVal Название As String, ByVal X As Decimal, ByVal Y As Decimal)
@@ -450,6 +462,8 @@ Partial Public Class Form1
         Гр.FillRectangle(перо_Цвет1, X, Y, расчет_ширины_таблички, 15)
         Гр.DrawRectangle(Pens.Brown, X, Y, расчет_ширины_таблички, 15)
         Гр.DrawString(Название, шрифт_СИТИ, Brushes.Black, X + 2, Y)
+        перо_Цвет1.Dispose()
+        шрифт_СИТИ.Dispose()
     End Sub
 
 End Class

@@ -22,7 +22,7 @@ Partial Public Class Form1
         Dim Длина_глиссады As Integer
         Длина_глиссады = Math.Round(CruisingAlt / 197 + 2)
 
-        ' Stays 0 unless TOD falls beyond wp-2.
+        ' Stays 0 unless TOD falls beyond wp-2 onto the leg toward wp-3.
         Dim Raznica_milny As Integer
         Raznica_milny = 0
 
@@ -101,10 +101,10 @@ Partial Public Class Form1
         If Not Второй_нужен And Not Третий_нужен Then Dist1 = Длина_глиссады - 30 - Дистанция2(широта_4th(порядковый_номер_полосы), долгота_4th(порядковый_номер_полосы), широта_1th(порядковый_номер_полосы), долгота_1th(порядковый_номер_полосы))
 
         ' Dist2 is the leg from wp-2 to 1th. If Dist1 fits inside it, TOD goes on that leg, Dist1
-        ' from 1th along d. Otherwise TOD moves past wp-2 onto the leg toward wp-3, which needs at
-        ' least three waypoints.
+        ' from 1th along d. Otherwise TOD moves past wp-2 onto the leg toward wp-3. A plan of two
+        ' waypoints has no such leg, so TOD stays on the line along d, past wp-2.
         Dist2 = Дистанция2(град_мин_сек_в_дес_дробь(Waypoint_широта(wp - 2)), град_мин_сек_в_дес_дробь(Waypoint_долгота(wp - 2)), широта_1th(порядковый_номер_полосы), долгота_1th(порядковый_номер_полосы))
-        If Dist2 > Dist1 Then
+        If Dist2 > Dist1 Or wp < 3 Then
             широта_TOD(порядковый_номер_полосы) = широтa2(широта_1th(порядковый_номер_полосы), d, Dist1)
             долгота_TOD(порядковый_номер_полосы) = долготa2(долгота_1th(порядковый_номер_полосы), широта_1th(порядковый_номер_полосы), широта_TOD(порядковый_номер_полосы), d, Dist1)
         Else
@@ -162,8 +162,9 @@ Partial Public Class Form1
             If Дистанция2(широта_ДПРМ(порядковый_номер_полосы), долгота_ДПРМ(порядковый_номер_полосы), NDB(prov, 0), NDB(prov, 1)) <= 1.2 Then
 
                 ' ful_str records frequencies already written, each followed by a space, so a
-                ' frequency shared by several beacons is listed once.
-                If InStr(ful_str, NDB(prov, 4) + " ") = 0 Then
+                ' frequency shared by several beacons is listed once. The search adds a space in
+                ' front too, so 375 is not taken for the end of 1375.
+                If InStr(" " + ful_str, " " + NDB(prov, 4) + " ") = 0 Then
                     файл_маршрута.WriteLine("(<b>" + NDB(prov, 2) + "</b>) " + NDB(prov, 4) + " kHz.    ")
                     ful_str = ful_str + NDB(prov, 4) + " "
                 End If
@@ -181,7 +182,7 @@ Partial Public Class Form1
         ful_str = ""
         For prov = 0 To Количество_NDB - 1
             If Дистанция2(широта_БПРМ(порядковый_номер_полосы), долгота_БПРМ(порядковый_номер_полосы), NDB(prov, 0), NDB(prov, 1)) <= 1.2 Then
-                If InStr(ful_str, NDB(prov, 4) + " ") = 0 Then
+                If InStr(" " + ful_str, " " + NDB(prov, 4) + " ") = 0 Then
                     файл_маршрута.WriteLine("(<b>" + NDB(prov, 2) + "</b>) " + NDB(prov, 4) + " kHz.    ")
                     ful_str = ful_str + NDB(prov, 4) + " "
                 End If

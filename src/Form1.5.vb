@@ -43,7 +43,7 @@ Partial Public Class Form1
     If Directory.Exists(simroot & (Путь_к_самолету(Номер_Самолета))) Then
     ' The file is overwritten each time. It uses code page 1251 to match the charset declared in
     ' the meta tag.
-    Dim SwBrief As New IO.StreamWriter(simroot & (Путь_к_самолету(Номер_Самолета)) & "\b707_check.htm", False, кодировка1251)
+    Using SwBrief As New IO.StreamWriter(simroot & (Путь_к_самолету(Номер_Самолета)) & "\b707_check.htm", False, кодировка1251)
     SwBrief.WriteLine("<meta http-equiv=""Content-Type"" content=""text/html; charset=windows-1251"">
 <style type=""text/css"" media=""all"">
 body {font: 12px Arial; color: #272723; margin-top:0;}
@@ -232,7 +232,7 @@ p  {text-align=justify;}
 
         If b < 180 Then
             Эшелон_слишком_мал = True
-            SwBrief.WriteLine("<br>Way point <font color = red><b>" & """" & Waypoint(wp - 3) & """" & "</b></font> is too close to the destination airport. For approaches to be calculated, this point must be removed.")
+            SwBrief.WriteLine("<br>Way point <font color = red><b>" & """" & Waypoint(Math.Max(wp - 3, 0)) & """" & "</b></font> is too close to the destination airport. For approaches to be calculated, this point must be removed.")
         End If
         ' The briefing is closed before the approaches are built, so nothing from
         ' Построение_подхода goes into this stream.
@@ -244,6 +244,7 @@ p  {text-align=justify;}
             Next
         End If
     End If
+    End Using
     End If
     End Sub
 
@@ -380,7 +381,7 @@ p  {text-align=justify;}
     Private Sub LinkLabel2_LinkClicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LinkLabel2.LinkClicked, Button2.Click
         If File.Exists(LoadManager_path) Then
             ' The path is quoted so folders with spaces still start correctly.
-            Shell("""" & LoadManager_path & """", AppWinStyle.Hide)
+            Shell("""" & LoadManager_path & """", AppWinStyle.NormalFocus)
         Else
             MsgBox("Path to  «ACE707.exe» not found. Specify the path manually in the Settings.")
         End If

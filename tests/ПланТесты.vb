@@ -8,6 +8,40 @@ Public Class ПланТесты
         Return Форма
     End Function
 
+    'целые кружки точек на карте: пятна чисто красного размером с кружок, не обрезанные краем картинки
+    Private Function Целых_точек(ByVal Файл As String) As Integer
+        Using К As New Drawing.Bitmap(New MemoryStream(File.ReadAllBytes(Файл)))
+            Dim Красный(К.Width - 1, К.Height - 1) As Boolean
+            For x = 0 To К.Width - 1
+                For y = 0 To К.Height - 1
+                    Красный(x, y) = К.GetPixel(x, y).ToArgb() = Drawing.Color.Red.ToArgb()
+                Next
+            Next
+            Dim Число As Integer = 0
+            For x = 0 To К.Width - 1
+                For y = 0 To К.Height - 1
+                    If Not Красный(x, y) Then Continue For
+                    Dim Обрезан As Boolean = False
+                    Dim Размер As Integer = 0
+                    Dim Пятно As New Stack(Of Drawing.Point)({New Drawing.Point(x, y)})
+                    Красный(x, y) = False
+                    Do While Пятно.Count > 0
+                        Dim Т As Drawing.Point = Пятно.Pop()
+                        Размер += 1
+                        If Т.X < 2 Or Т.Y < 2 Or Т.X > К.Width - 3 Or Т.Y > К.Height - 3 Then Обрезан = True : Continue Do
+                        For dx = -2 To 2
+                            For dy = -2 To 2
+                                If Красный(Т.X + dx, Т.Y + dy) Then Красный(Т.X + dx, Т.Y + dy) = False : Пятно.Push(New Drawing.Point(Т.X + dx, Т.Y + dy))
+                            Next
+                        Next
+                    Loop
+                    If Not Обрезан And Размер > 20 Then Число += 1
+                Next
+            Next
+            Return Число
+        End Using
+    End Function
+
     <Fact>
     Sub План_дает_брифинг_и_файлы_AWC()
         Dim Сим As String = Папка_сима()
@@ -82,6 +116,35 @@ Public Class ПланТесты
         Assert.Contains("#link10L", Текст)
         Assert.DoesNotContain("#link06R", Текст)
         Assert.DoesNotContain("#link01", Текст)
+    End Sub
+
+    <Fact>
+    Sub План_из_двух_аэродромов()
+        Dim Сим As String = Папка_сима()
+        Using Форма As Form1 = Форма_с_симом(Сим)
+            ' 70 км: подходы не считаются, причина названа
+            Форма.Загрузка_плана(План(В_планах(Сим, "UUEE_UUDD.PLN"), 35000, "UUEE", 55.972642, 37.414589, "UUDD", 55.408611, 37.906111))
+            Assert.Contains("<b>""UUEE""</b></font> is too close", Брифинг(Сим))
+            Assert.Empty(Directory.GetFiles(Сим & "Civa\ADEU", "APPROACH_*"))
+            ' 185 км на 39000 футов: TOD за аэродромом вылета, подходы считаются
+            Форма.Загрузка_плана(План(В_планах(Сим, "XDEP_ULLI.PLN"), 39000, "XDEP", 59.8, 33.57, "ULLI", 59.800292, 30.262503))
+            Assert.Contains("Approach to the runway 28L", Брифинг(Сим))
+            Assert.Equal(4, Directory.GetFiles(Сим & "Civa\ADEU", "APPROACH_*").Length)
+        End Using
+    End Sub
+
+    <Fact>
+    Sub TOD_дальше_всех_точек_на_карте_подхода()
+        ' подход на 28R (картинка 2.png): XWP3, TOD, XWP2, 1-й и 4-й развороты, ULLI; TOD за XWP3
+        Dim Сим As String = Папка_сима()
+        Using Форма As Form1 = Форма_с_симом(Сим)
+            ' к северу от всех точек
+            Форма.Загрузка_плана(План(В_планах(Сим, "XDEP_ULLI.PLN"), 39000, "XDEP", 61.5, 32.05, "XWP3", 60.52, 32.05, "XWP2", 59.8, 32.05, "ULLI", 59.800292, 30.262503))
+            Assert.Equal(6, Целых_точек(Appfolder & "\2.png"))
+            ' к востоку от всех точек
+            Форма.Загрузка_плана(План(В_планах(Сим, "XDEP_ULLI.PLN"), 41000, "XDEP", 59.8, 35.0, "XWP3", 59.8, 33.48, "XWP2", 59.8, 32.05, "ULLI", 59.800292, 30.262503))
+            Assert.Equal(6, Целых_точек(Appfolder & "\2.png"))
+        End Using
     End Sub
 
     <Fact>
