@@ -52,7 +52,7 @@ Partial Public Class Form1
     Dim wp As Integer = 0
     Dim порядковый_номер_полосы As Integer = 0
     Dim Порядковый_номер_ППМ As Integer = 1
-    Dim Cтартовый_Порядковый_номер_ППМ As Integer = 1
+    Dim Стартовый_Порядковый_номер_ППМ As Integer = 1
     Dim широта_4th(20) As Decimal
     Dim долгота_4th(20) As Decimal
     Dim широта_3th(20) As Decimal
@@ -112,13 +112,13 @@ Partial Public Class Form1
     Friend WithEvents Label2 As System.Windows.Forms.Label
     Friend WithEvents Label1 As System.Windows.Forms.Label
     Friend WithEvents TextBox_топливо As System.Windows.Forms.TextBox
-    Friend WithEvents TextBox_Reserve4_perсent As System.Windows.Forms.TextBox
-    Friend WithEvents TextBox_Reserve1_perсent As System.Windows.Forms.TextBox
-    Friend WithEvents TextBox_Main4_perсent As System.Windows.Forms.TextBox
-    Friend WithEvents TextBox_Main3_perсent As System.Windows.Forms.TextBox
-    Friend WithEvents TextBox_Center_perсent As System.Windows.Forms.TextBox
-    Friend WithEvents TextBox_Main2_perсent As System.Windows.Forms.TextBox
-    Friend WithEvents TextBox_Main1_perсent As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox_Reserve4_percent As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox_Reserve1_percent As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox_Main4_percent As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox_Main3_percent As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox_Center_percent As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox_Main2_percent As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox_Main1_percent As System.Windows.Forms.TextBox
     Friend WithEvents Label5 As System.Windows.Forms.Label
     Friend WithEvents Button2 As System.Windows.Forms.Button
     Friend WithEvents TabPage3 As System.Windows.Forms.TabPage

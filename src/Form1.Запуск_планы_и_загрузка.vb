@@ -188,7 +188,7 @@ Partial Public Class Form1
 
         For Each Бак As String() In Баки
             Controls.Find("TextBox_" & Бак(0) & "_lbs", True)(0).Text = Math.Round(Доля(Бак(0)))
-            Controls.Find("TextBox_" & Бак(0) & "_perсent", True)(0).Text = Math.Round(Доля(Бак(0)) / CInt(Бак(1)) * 100)
+            Controls.Find("TextBox_" & Бак(0) & "_percent", True)(0).Text = Math.Round(Доля(Бак(0)) / CInt(Бак(1)) * 100)
         Next
         TextBox_взлетный_вес.Text = Взлетный_вес
         TextBox_Estimated_landing_Weight.Text = Посадочный_вес

@@ -22,20 +22,20 @@ Partial Class Form1
         Me.Label3 = New System.Windows.Forms.Label()
         Me.TextBox_Reserve4_lbs = New System.Windows.Forms.TextBox()
         Me.TextBox_Main3_lbs = New System.Windows.Forms.TextBox()
-        Me.TextBox_Reserve4_perсent = New System.Windows.Forms.TextBox()
+        Me.TextBox_Reserve4_percent = New System.Windows.Forms.TextBox()
         Me.TextBox_Reserve1_lbs = New System.Windows.Forms.TextBox()
-        Me.TextBox_Main3_perсent = New System.Windows.Forms.TextBox()
+        Me.TextBox_Main3_percent = New System.Windows.Forms.TextBox()
         Me.TextBox_Main4_lbs = New System.Windows.Forms.TextBox()
-        Me.TextBox_Reserve1_perсent = New System.Windows.Forms.TextBox()
+        Me.TextBox_Reserve1_percent = New System.Windows.Forms.TextBox()
         Me.TextBox_Center_lbs = New System.Windows.Forms.TextBox()
-        Me.TextBox_Main4_perсent = New System.Windows.Forms.TextBox()
-        Me.TextBox_Center_perсent = New System.Windows.Forms.TextBox()
+        Me.TextBox_Main4_percent = New System.Windows.Forms.TextBox()
+        Me.TextBox_Center_percent = New System.Windows.Forms.TextBox()
         Me.TextBox_Main2_lbs = New System.Windows.Forms.TextBox()
         Me.Button_расчитать_скорости = New System.Windows.Forms.Button()
-        Me.TextBox_Main2_perсent = New System.Windows.Forms.TextBox()
+        Me.TextBox_Main2_percent = New System.Windows.Forms.TextBox()
         Me.TextBox_Main1_lbs = New System.Windows.Forms.TextBox()
         Me.Label11 = New System.Windows.Forms.Label()
-        Me.TextBox_Main1_perсent = New System.Windows.Forms.TextBox()
+        Me.TextBox_Main1_percent = New System.Windows.Forms.TextBox()
         Me.Label7 = New System.Windows.Forms.Label()
         Me.PictureBox_топливо_израсходовать = New System.Windows.Forms.PictureBox()
         Me.PictureBox_топливо = New System.Windows.Forms.PictureBox()
@@ -185,20 +185,20 @@ Partial Class Form1
         Me.TabPage1.Controls.Add(Me.Label3)
         Me.TabPage1.Controls.Add(Me.TextBox_Reserve4_lbs)
         Me.TabPage1.Controls.Add(Me.TextBox_Main3_lbs)
-        Me.TabPage1.Controls.Add(Me.TextBox_Reserve4_perсent)
+        Me.TabPage1.Controls.Add(Me.TextBox_Reserve4_percent)
         Me.TabPage1.Controls.Add(Me.TextBox_Reserve1_lbs)
-        Me.TabPage1.Controls.Add(Me.TextBox_Main3_perсent)
+        Me.TabPage1.Controls.Add(Me.TextBox_Main3_percent)
         Me.TabPage1.Controls.Add(Me.TextBox_Main4_lbs)
-        Me.TabPage1.Controls.Add(Me.TextBox_Reserve1_perсent)
+        Me.TabPage1.Controls.Add(Me.TextBox_Reserve1_percent)
         Me.TabPage1.Controls.Add(Me.TextBox_Center_lbs)
-        Me.TabPage1.Controls.Add(Me.TextBox_Main4_perсent)
-        Me.TabPage1.Controls.Add(Me.TextBox_Center_perсent)
+        Me.TabPage1.Controls.Add(Me.TextBox_Main4_percent)
+        Me.TabPage1.Controls.Add(Me.TextBox_Center_percent)
         Me.TabPage1.Controls.Add(Me.TextBox_Main2_lbs)
         Me.TabPage1.Controls.Add(Me.Button_расчитать_скорости)
-        Me.TabPage1.Controls.Add(Me.TextBox_Main2_perсent)
+        Me.TabPage1.Controls.Add(Me.TextBox_Main2_percent)
         Me.TabPage1.Controls.Add(Me.TextBox_Main1_lbs)
         Me.TabPage1.Controls.Add(Me.Label11)
-        Me.TabPage1.Controls.Add(Me.TextBox_Main1_perсent)
+        Me.TabPage1.Controls.Add(Me.TextBox_Main1_percent)
         Me.TabPage1.Controls.Add(Me.Label7)
         Me.TabPage1.Controls.Add(Me.PictureBox_топливо_израсходовать)
         Me.TabPage1.Controls.Add(Me.PictureBox_топливо)
@@ -290,16 +290,16 @@ Partial Class Form1
         Me.TextBox_Main3_lbs.TabIndex = 0
         Me.TextBox_Main3_lbs.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
-        'TextBox_Reserve4_perсent
+        'TextBox_Reserve4_percent
         '
-        Me.TextBox_Reserve4_perсent.Enabled = False
-        Me.TextBox_Reserve4_perсent.Font = New System.Drawing.Font("Microsoft Sans Serif", 11.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Pixel, CType(204, Byte))
-        Me.TextBox_Reserve4_perсent.Location = New System.Drawing.Point(247, 491)
-        Me.TextBox_Reserve4_perсent.Margin = New System.Windows.Forms.Padding(2, 3, 2, 3)
-        Me.TextBox_Reserve4_perсent.Name = "TextBox_Reserve4_perсent"
-        Me.TextBox_Reserve4_perсent.Size = New System.Drawing.Size(54, 20)
-        Me.TextBox_Reserve4_perсent.TabIndex = 0
-        Me.TextBox_Reserve4_perсent.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.TextBox_Reserve4_percent.Enabled = False
+        Me.TextBox_Reserve4_percent.Font = New System.Drawing.Font("Microsoft Sans Serif", 11.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Pixel, CType(204, Byte))
+        Me.TextBox_Reserve4_percent.Location = New System.Drawing.Point(247, 491)
+        Me.TextBox_Reserve4_percent.Margin = New System.Windows.Forms.Padding(2, 3, 2, 3)
+        Me.TextBox_Reserve4_percent.Name = "TextBox_Reserve4_percent"
+        Me.TextBox_Reserve4_percent.Size = New System.Drawing.Size(54, 20)
+        Me.TextBox_Reserve4_percent.TabIndex = 0
+        Me.TextBox_Reserve4_percent.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'TextBox_Reserve1_lbs
         '
@@ -312,16 +312,16 @@ Partial Class Form1
         Me.TextBox_Reserve1_lbs.TabIndex = 0
         Me.TextBox_Reserve1_lbs.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
-        'TextBox_Main3_perсent
+        'TextBox_Main3_percent
         '
-        Me.TextBox_Main3_perсent.Enabled = False
-        Me.TextBox_Main3_perсent.Font = New System.Drawing.Font("Microsoft Sans Serif", 11.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Pixel, CType(204, Byte))
-        Me.TextBox_Main3_perсent.Location = New System.Drawing.Point(247, 413)
-        Me.TextBox_Main3_perсent.Margin = New System.Windows.Forms.Padding(2, 3, 2, 3)
-        Me.TextBox_Main3_perсent.Name = "TextBox_Main3_perсent"
-        Me.TextBox_Main3_perсent.Size = New System.Drawing.Size(54, 20)
-        Me.TextBox_Main3_perсent.TabIndex = 0
-        Me.TextBox_Main3_perсent.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.TextBox_Main3_percent.Enabled = False
+        Me.TextBox_Main3_percent.Font = New System.Drawing.Font("Microsoft Sans Serif", 11.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Pixel, CType(204, Byte))
+        Me.TextBox_Main3_percent.Location = New System.Drawing.Point(247, 413)
+        Me.TextBox_Main3_percent.Margin = New System.Windows.Forms.Padding(2, 3, 2, 3)
+        Me.TextBox_Main3_percent.Name = "TextBox_Main3_percent"
+        Me.TextBox_Main3_percent.Size = New System.Drawing.Size(54, 20)
+        Me.TextBox_Main3_percent.TabIndex = 0
+        Me.TextBox_Main3_percent.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'TextBox_Main4_lbs
         '
@@ -334,16 +334,16 @@ Partial Class Form1
         Me.TextBox_Main4_lbs.TabIndex = 0
         Me.TextBox_Main4_lbs.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
-        'TextBox_Reserve1_perсent
+        'TextBox_Reserve1_percent
         '
-        Me.TextBox_Reserve1_perсent.Enabled = False
-        Me.TextBox_Reserve1_perсent.Font = New System.Drawing.Font("Microsoft Sans Serif", 11.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Pixel, CType(204, Byte))
-        Me.TextBox_Reserve1_perсent.Location = New System.Drawing.Point(247, 465)
-        Me.TextBox_Reserve1_perсent.Margin = New System.Windows.Forms.Padding(2, 3, 2, 3)
-        Me.TextBox_Reserve1_perсent.Name = "TextBox_Reserve1_perсent"
-        Me.TextBox_Reserve1_perсent.Size = New System.Drawing.Size(54, 20)
-        Me.TextBox_Reserve1_perсent.TabIndex = 0
-        Me.TextBox_Reserve1_perсent.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.TextBox_Reserve1_percent.Enabled = False
+        Me.TextBox_Reserve1_percent.Font = New System.Drawing.Font("Microsoft Sans Serif", 11.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Pixel, CType(204, Byte))
+        Me.TextBox_Reserve1_percent.Location = New System.Drawing.Point(247, 465)
+        Me.TextBox_Reserve1_percent.Margin = New System.Windows.Forms.Padding(2, 3, 2, 3)
+        Me.TextBox_Reserve1_percent.Name = "TextBox_Reserve1_percent"
+        Me.TextBox_Reserve1_percent.Size = New System.Drawing.Size(54, 20)
+        Me.TextBox_Reserve1_percent.TabIndex = 0
+        Me.TextBox_Reserve1_percent.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'TextBox_Center_lbs
         '
@@ -356,27 +356,27 @@ Partial Class Form1
         Me.TextBox_Center_lbs.TabIndex = 0
         Me.TextBox_Center_lbs.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
-        'TextBox_Main4_perсent
+        'TextBox_Main4_percent
         '
-        Me.TextBox_Main4_perсent.Enabled = False
-        Me.TextBox_Main4_perсent.Font = New System.Drawing.Font("Microsoft Sans Serif", 11.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Pixel, CType(204, Byte))
-        Me.TextBox_Main4_perсent.Location = New System.Drawing.Point(247, 439)
-        Me.TextBox_Main4_perсent.Margin = New System.Windows.Forms.Padding(2, 3, 2, 3)
-        Me.TextBox_Main4_perсent.Name = "TextBox_Main4_perсent"
-        Me.TextBox_Main4_perсent.Size = New System.Drawing.Size(54, 20)
-        Me.TextBox_Main4_perсent.TabIndex = 0
-        Me.TextBox_Main4_perсent.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.TextBox_Main4_percent.Enabled = False
+        Me.TextBox_Main4_percent.Font = New System.Drawing.Font("Microsoft Sans Serif", 11.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Pixel, CType(204, Byte))
+        Me.TextBox_Main4_percent.Location = New System.Drawing.Point(247, 439)
+        Me.TextBox_Main4_percent.Margin = New System.Windows.Forms.Padding(2, 3, 2, 3)
+        Me.TextBox_Main4_percent.Name = "TextBox_Main4_percent"
+        Me.TextBox_Main4_percent.Size = New System.Drawing.Size(54, 20)
+        Me.TextBox_Main4_percent.TabIndex = 0
+        Me.TextBox_Main4_percent.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
-        'TextBox_Center_perсent
+        'TextBox_Center_percent
         '
-        Me.TextBox_Center_perсent.Enabled = False
-        Me.TextBox_Center_perсent.Font = New System.Drawing.Font("Microsoft Sans Serif", 11.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Pixel, CType(204, Byte))
-        Me.TextBox_Center_perсent.Location = New System.Drawing.Point(247, 387)
-        Me.TextBox_Center_perсent.Margin = New System.Windows.Forms.Padding(2, 3, 2, 3)
-        Me.TextBox_Center_perсent.Name = "TextBox_Center_perсent"
-        Me.TextBox_Center_perсent.Size = New System.Drawing.Size(54, 20)
-        Me.TextBox_Center_perсent.TabIndex = 0
-        Me.TextBox_Center_perсent.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.TextBox_Center_percent.Enabled = False
+        Me.TextBox_Center_percent.Font = New System.Drawing.Font("Microsoft Sans Serif", 11.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Pixel, CType(204, Byte))
+        Me.TextBox_Center_percent.Location = New System.Drawing.Point(247, 387)
+        Me.TextBox_Center_percent.Margin = New System.Windows.Forms.Padding(2, 3, 2, 3)
+        Me.TextBox_Center_percent.Name = "TextBox_Center_percent"
+        Me.TextBox_Center_percent.Size = New System.Drawing.Size(54, 20)
+        Me.TextBox_Center_percent.TabIndex = 0
+        Me.TextBox_Center_percent.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'TextBox_Main2_lbs
         '
@@ -398,16 +398,16 @@ Partial Class Form1
         Me.Button_расчитать_скорости.Text = "Calculate speeds V1, Vr, V2, Vref"
         Me.Button_расчитать_скорости.UseVisualStyleBackColor = True
         '
-        'TextBox_Main2_perсent
+        'TextBox_Main2_percent
         '
-        Me.TextBox_Main2_perсent.Enabled = False
-        Me.TextBox_Main2_perсent.Font = New System.Drawing.Font("Microsoft Sans Serif", 11.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Pixel, CType(204, Byte))
-        Me.TextBox_Main2_perсent.Location = New System.Drawing.Point(247, 361)
-        Me.TextBox_Main2_perсent.Margin = New System.Windows.Forms.Padding(2, 3, 2, 3)
-        Me.TextBox_Main2_perсent.Name = "TextBox_Main2_perсent"
-        Me.TextBox_Main2_perсent.Size = New System.Drawing.Size(54, 20)
-        Me.TextBox_Main2_perсent.TabIndex = 0
-        Me.TextBox_Main2_perсent.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.TextBox_Main2_percent.Enabled = False
+        Me.TextBox_Main2_percent.Font = New System.Drawing.Font("Microsoft Sans Serif", 11.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Pixel, CType(204, Byte))
+        Me.TextBox_Main2_percent.Location = New System.Drawing.Point(247, 361)
+        Me.TextBox_Main2_percent.Margin = New System.Windows.Forms.Padding(2, 3, 2, 3)
+        Me.TextBox_Main2_percent.Name = "TextBox_Main2_percent"
+        Me.TextBox_Main2_percent.Size = New System.Drawing.Size(54, 20)
+        Me.TextBox_Main2_percent.TabIndex = 0
+        Me.TextBox_Main2_percent.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'TextBox_Main1_lbs
         '
@@ -430,16 +430,16 @@ Partial Class Form1
         Me.Label11.Text = "              TO Gross Weight" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "E" & _
     "stimated Landing Weight"
         '
-        'TextBox_Main1_perсent
+        'TextBox_Main1_percent
         '
-        Me.TextBox_Main1_perсent.Enabled = False
-        Me.TextBox_Main1_perсent.Font = New System.Drawing.Font("Microsoft Sans Serif", 11.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Pixel, CType(204, Byte))
-        Me.TextBox_Main1_perсent.Location = New System.Drawing.Point(247, 335)
-        Me.TextBox_Main1_perсent.Margin = New System.Windows.Forms.Padding(2, 3, 2, 3)
-        Me.TextBox_Main1_perсent.Name = "TextBox_Main1_perсent"
-        Me.TextBox_Main1_perсent.Size = New System.Drawing.Size(54, 20)
-        Me.TextBox_Main1_perсent.TabIndex = 0
-        Me.TextBox_Main1_perсent.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.TextBox_Main1_percent.Enabled = False
+        Me.TextBox_Main1_percent.Font = New System.Drawing.Font("Microsoft Sans Serif", 11.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Pixel, CType(204, Byte))
+        Me.TextBox_Main1_percent.Location = New System.Drawing.Point(247, 335)
+        Me.TextBox_Main1_percent.Margin = New System.Windows.Forms.Padding(2, 3, 2, 3)
+        Me.TextBox_Main1_percent.Name = "TextBox_Main1_percent"
+        Me.TextBox_Main1_percent.Size = New System.Drawing.Size(54, 20)
+        Me.TextBox_Main1_percent.TabIndex = 0
+        Me.TextBox_Main1_percent.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'Label7
         '

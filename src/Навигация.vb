@@ -57,14 +57,14 @@ Module Навигация
     End Function
 
     'широта точки, в которую приходим из точки с широтой широта курсом курс через км километров
-    Function широтa2(ByVal широта As Double, ByVal курс As Double, ByVal км As Double) As Double
+    Function широта2(ByVal широта As Double, ByVal курс As Double, ByVal км As Double) As Double
         Dim ф1 As Double = В_радианы(широта)
         Dim угол As Double = км / Радиус_Земли
         Return радианы_в_градусы(Math.Asin(Math.Sin(ф1) * Math.Cos(угол) + Math.Cos(ф1) * Math.Sin(угол) * Math.Cos(В_радианы(курс))))
     End Function
 
     'долгота той же точки: долгота и широта начала и уже найденная широта конца
-    Function долготa2(ByVal долгота As Double, ByVal широта1 As Double, ByVal широта2 As Double, ByVal курс As Double, ByVal км As Double) As Double
+    Function долгота2(ByVal долгота As Double, ByVal широта1 As Double, ByVal широта2 As Double, ByVal курс As Double, ByVal км As Double) As Double
         Dim ф1 As Double = В_радианы(широта1)
         Dim угол As Double = км / Радиус_Земли
         Return долгота + радианы_в_градусы(Math.Atan2(Math.Sin(В_радианы(курс)) * Math.Sin(угол) * Math.Cos(ф1), Math.Cos(угол) - Math.Sin(ф1) * Math.Sin(В_радианы(широта2))))

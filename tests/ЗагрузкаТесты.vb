@@ -16,8 +16,8 @@ Public Class ЗагрузкаТесты
             Assert.Equal({"15200", "26900", "0", "26900", "15200", "2900", "2900"},
                          {Форма.TextBox_Main1_lbs, Форма.TextBox_Main2_lbs, Форма.TextBox_Center_lbs, Форма.TextBox_Main3_lbs,
                           Форма.TextBox_Main4_lbs, Форма.TextBox_Reserve1_lbs, Форма.TextBox_Reserve4_lbs}.Select(Function(Бак) Бак.Text).ToArray())
-            Assert.Equal({"100", "92", "0", "100"}, {Форма.TextBox_Main1_perсent, Форма.TextBox_Main2_perсent,
-                         Форма.TextBox_Center_perсent, Форма.TextBox_Reserve4_perсent}.Select(Function(Бак) Бак.Text).ToArray())
+            Assert.Equal({"100", "92", "0", "100"}, {Форма.TextBox_Main1_percent, Форма.TextBox_Main2_percent,
+                         Форма.TextBox_Center_percent, Форма.TextBox_Reserve4_percent}.Select(Function(Бак) Бак.Text).ToArray())
             Assert.Equal("270000", Форма.TextBox_взлетный_вес.Text)
             Assert.Equal("185800", Форма.TextBox_Estimated_landing_Weight.Text)
             Assert.Equal({"132", "140", "152", "128"}, {V1, Vr.ToString(), V2.ToString(), Vref.ToString()})
@@ -37,7 +37,7 @@ Public Class ЗагрузкаТесты
             ' топлива хватает на резервные баки и часть баков 1 и 4, поровну
             Расчет(Форма, "150000", "10000")
             Assert.Equal({"2100", "2100", "0", "0", "0", "14"}, {Форма.TextBox_Main1_lbs, Форма.TextBox_Main4_lbs, Форма.TextBox_Main2_lbs,
-                         Форма.TextBox_Main3_lbs, Форма.TextBox_Center_lbs, Форма.TextBox_Main4_perсent}.Select(Function(Бак) Бак.Text).ToArray())
+                         Форма.TextBox_Main3_lbs, Форма.TextBox_Center_lbs, Форма.TextBox_Main4_percent}.Select(Function(Бак) Бак.Text).ToArray())
             Assert.Equal("155800", Форма.TextBox_Estimated_landing_Weight.Text)
 
             ' вес ровно на границе строки таблицы берет эту строку, на фунт больше - следующую
