@@ -54,32 +54,32 @@ Partial Public Class Form1
         DA_2B = Поправка_на_широту(DA_2B, град_мин_сек_в_дес_дробь(Waypoint_широта(wp - 2)), град_мин_сек_в_дес_дробь(Waypoint_широта(wp - 1)))
         dO_2B = град_мин_сек_в_дес_дробь(Waypoint_широта(wp - 2)) - град_мин_сек_в_дес_дробь(Waypoint_широта(wp - 1))
         'определение максимального и минимального смещения по плоскости
-        Dim MAX_DA As Double
-        ' This starts at 0, so the last waypoint (offset 0) always lies inside the range. Despite
-        ' its name, MAX_DA ends as the smallest DA and is never above 0. Points whose flag is off
-        ' keep their Decimal default of 0, so they cannot widen the range.
-        MAX_DA = 0
-        If DA_TOD < MAX_DA Then
-            MAX_DA = DA_TOD
+        Dim MIN_DA As Double
+        ' This starts at 0, so the last waypoint (offset 0) always lies inside the range. MIN_DA
+        ' ends as the smallest DA and is never above 0. Points whose flag is off keep their
+        ' Decimal default of 0, so they cannot widen the range.
+        MIN_DA = 0
+        If DA_TOD < MIN_DA Then
+            MIN_DA = DA_TOD
         End If
-        If DA_1th < MAX_DA Then
-            MAX_DA = DA_1th
+        If DA_1th < MIN_DA Then
+            MIN_DA = DA_1th
         End If
-        If DA_2th < MAX_DA Then
-            MAX_DA = DA_2th
+        If DA_2th < MIN_DA Then
+            MIN_DA = DA_2th
         End If
-        If DA_3th < MAX_DA Then
-            MAX_DA = DA_3th
+        If DA_3th < MIN_DA Then
+            MIN_DA = DA_3th
         End If
-        If DA_4th < MAX_DA Then
-            MAX_DA = DA_4th
+        If DA_4th < MIN_DA Then
+            MIN_DA = DA_4th
         End If
-        If DA_2B < MAX_DA Then
-            MAX_DA = DA_2B
+        If DA_2B < MIN_DA Then
+            MIN_DA = DA_2B
         End If
         If Расстояние_больше Then
-            If DA_1B < MAX_DA Then
-                MAX_DA = DA_1B
+            If DA_1B < MIN_DA Then
+                MIN_DA = DA_1B
             End If
         End If
         Dim Min_dO As Double
@@ -107,30 +107,30 @@ Partial Public Class Form1
                 Min_dO = dO_1B
             End If
         End If
-        Dim MIN_DA As Double
-        ' Despite its name, MIN_DA ends as the largest DA and is never below 0.
-        MIN_DA = 0
-        If DA_TOD >= MIN_DA Then
-            MIN_DA = DA_TOD
+        Dim MAX_DA As Double
+        ' MAX_DA ends as the largest DA and is never below 0.
+        MAX_DA = 0
+        If DA_TOD >= MAX_DA Then
+            MAX_DA = DA_TOD
         End If
-        If DA_1th >= MIN_DA Then
-            MIN_DA = DA_1th
+        If DA_1th >= MAX_DA Then
+            MAX_DA = DA_1th
         End If
-        If DA_2th >= MIN_DA Then
-            MIN_DA = DA_2th
+        If DA_2th >= MAX_DA Then
+            MAX_DA = DA_2th
         End If
-        If DA_3th >= MIN_DA Then
-            MIN_DA = DA_3th
+        If DA_3th >= MAX_DA Then
+            MAX_DA = DA_3th
         End If
-        If DA_4th >= MIN_DA Then
-            MIN_DA = DA_4th
+        If DA_4th >= MAX_DA Then
+            MAX_DA = DA_4th
         End If
-        If DA_2B >= MIN_DA Then
-            MIN_DA = DA_2B
+        If DA_2B >= MAX_DA Then
+            MAX_DA = DA_2B
         End If
         If Расстояние_больше Then
-            If DA_1B >= MIN_DA Then
-                MIN_DA = DA_1B
+            If DA_1B >= MAX_DA Then
+                MAX_DA = DA_1B
             End If
         End If
         Dim Max_dO As Double
@@ -158,19 +158,19 @@ Partial Public Class Form1
                 Max_dO = dO_1B
             End If
         End If
-        Dim рассчет_масштаба_по_оси_Y_в_градусах As Double
-        рассчет_масштаба_по_оси_Y_в_градусах = Math.Abs(MIN_DA) + Math.Abs(MAX_DA)
+        Dim рассчет_масштаба_по_оси_X_в_градусах As Double
+        рассчет_масштаба_по_оси_X_в_градусах = Math.Abs(MAX_DA) + Math.Abs(MIN_DA)
 
-        Dim рассчет_масштаба_по_оси_X_в_градусах As Decimal
-        рассчет_масштаба_по_оси_X_в_градусах = Math.Abs(Max_dO) + Math.Abs(Min_dO)
+        Dim рассчет_масштаба_по_оси_Y_в_градусах As Decimal
+        рассчет_масштаба_по_оси_Y_в_градусах = Math.Abs(Max_dO) + Math.Abs(Min_dO)
         ' Spans above 4 are replaced by the fixed values 1 and 2. The Else branch below tests for
         ' exactly these values to pick fixed offsets, so a change here needs the same change
         ' there. A real span of exactly 1 or 2 also takes those fixed offsets.
-        If рассчет_масштаба_по_оси_Y_в_градусах > 4 Then
-            рассчет_масштаба_по_оси_Y_в_градусах = 1
-        End If
         If рассчет_масштаба_по_оси_X_в_градусах > 4 Then
-            рассчет_масштаба_по_оси_X_в_градусах = 2
+            рассчет_масштаба_по_оси_X_в_градусах = 1
+        End If
+        If рассчет_масштаба_по_оси_Y_в_градусах > 4 Then
+            рассчет_масштаба_по_оси_Y_в_градусах = 2
         End If
         Dim масштаб As Integer
         масштаб = 1
@@ -179,15 +179,15 @@ Partial Public Class Form1
         Dim корректирующий_сдвиг_по_оси_Y As Integer
         корректирующий_сдвиг_по_оси_Y = 0
 
-        ' The division happens only when the Y span is greater than the X span, and the X span is
+        ' The division happens only when the X span is greater than the Y span, and the Y span is
         ' at least 0, so it never divides by zero. For example, a span of 2.5 gives масштаб = 350
         ' / 2.5 = 140 pixels per degree.
-        If рассчет_масштаба_по_оси_Y_в_градусах > рассчет_масштаба_по_оси_X_в_градусах Then
-            масштаб = 350 / рассчет_масштаба_по_оси_Y_в_градусах
+        If рассчет_масштаба_по_оси_X_в_градусах > рассчет_масштаба_по_оси_Y_в_градусах Then
+            масштаб = 350 / рассчет_масштаба_по_оси_X_в_градусах
             ' When the negative side is wider, the origin moves right to x = 400 so those points
-            ' fit to its left. For example, MAX_DA = -2 at 140 pixels per degree puts the farthest
+            ' fit to its left. For example, MIN_DA = -2 at 140 pixels per degree puts the farthest
             ' point at 400 - 280 = 120.
-            If Math.Abs(MAX_DA) > Math.Abs(MIN_DA) Then
+            If Math.Abs(MIN_DA) > Math.Abs(MAX_DA) Then
                 корректирующий_сдвиг_по_оси_X = 400
             End If
             корректирующий_сдвиг_по_оси_Y = Max_dO * масштаб + 40
@@ -195,14 +195,14 @@ Partial Public Class Form1
             масштаб = 150
             ' Outside the fixed case, the shift is (550 - span * 150) / 2. For example, a span of
             ' 0.5 gives 237.5, which is stored as 238 after Integer rounding.
-            If рассчет_масштаба_по_оси_Y_в_градусах = 1 Then
+            If рассчет_масштаба_по_оси_X_в_градусах = 1 Then
                 корректирующий_сдвиг_по_оси_X = 256
             Else
-                корректирующий_сдвиг_по_оси_X = (550 - рассчет_масштаба_по_оси_Y_в_градусах * масштаб) / 2
+                корректирующий_сдвиг_по_оси_X = (550 - рассчет_масштаба_по_оси_X_в_градусах * масштаб) / 2
             End If
             ' Max_dO * масштаб + 40 puts the point with the largest dO 40 px below the top edge,
             ' because y = shift - dO * scale.
-            If рассчет_масштаба_по_оси_X_в_градусах = 2 Then
+            If рассчет_масштаба_по_оси_Y_в_градусах = 2 Then
                 корректирующий_сдвиг_по_оси_Y = 300
             Else
                 корректирующий_сдвиг_по_оси_Y = Max_dO * масштаб + 40
@@ -210,13 +210,13 @@ Partial Public Class Form1
         End If
         'создание растра
         Dim img As Bitmap
-        ' Height is the X span times the scale plus 100. For example, Max_dO 0.3 and Min_dO -0.7
+        ' Height is the Y span times the scale plus 100. For example, Max_dO 0.3 and Min_dO -0.7
         ' at 150 give a shift of 85, points from y = 40 to y = 190, and a bitmap 250 high. The
         ' border uses 511 and height - 1 because DrawRectangle covers width + 1 pixels, which
         ' keeps the right and bottom edges inside the bitmap.
-        img = New Bitmap(512, CInt(рассчет_масштаба_по_оси_X_в_градусах * масштаб + 100))
+        img = New Bitmap(512, CInt(рассчет_масштаба_по_оси_Y_в_градусах * масштаб + 100))
         Гр = Graphics.FromImage(img)
-        Гр.DrawRectangle(Pens.Black, 0, 0, 511, рассчет_масштаба_по_оси_X_в_градусах * масштаб + 99)
+        Гр.DrawRectangle(Pens.Black, 0, 0, 511, рассчет_масштаба_по_оси_Y_в_градусах * масштаб + 99)
         'задание цветных перьев
         'цвет перьев
         Dim СИНИЕ_перо As Pen
@@ -395,75 +395,73 @@ Partial Public Class Form1
     Public Sub Табличка_Подпись_точки_план_полета(ByVal Гр As System.Drawing.Graphics, ByVal Номер As String, ByVal Название As String, ByVal X As Decimal, ByVal Y As Decimal)
 
         'создание переменных
-        Dim точка_приложения_текста As Point
         Dim расчет_ширины_таблички As Integer
         Dim расчет_высоты_таблички As Integer
-        Dim High As Integer
+        Dim Половина_ширины As Integer
 
         'задание шрифта 
-        Dim шрифт_СИТИ As Font
-        шрифт_СИТИ = New Font("Courier", 9, FontStyle.Regular)
+        Dim шрифт_таблички As Font
+        шрифт_таблички = New Font("Courier", 9, FontStyle.Regular)
         'определение ширины и высоты таблички
         расчет_ширины_таблички = Len(Trim(Название)) * 9 + 18 + 4
         ' This is the same layout as Табличка_Подпись_точки, with 18 px added for the Номер and
         ' "." prefix.
-        High = расчет_ширины_таблички / 2
+        Половина_ширины = расчет_ширины_таблички / 2
         расчет_высоты_таблички = 25
 
-        X = X - High
+        X = X - Половина_ширины
         Y = Y - расчет_высоты_таблички
         'задание начального цвета перо для градиента формы
-        Dim перо_Цвет1 As System.Drawing.Drawing2D.LinearGradientBrush
+        Dim кисть_градиента As System.Drawing.Drawing2D.LinearGradientBrush
         'задание размеров перу
         Dim Площадь_таблички As Rectangle
         Площадь_таблички = New Rectangle(90, 45, 50, 20)
         'определение цвета пера с изменением цвета по гризонтали
-        перо_Цвет1 = New Drawing2D.LinearGradientBrush(Площадь_таблички, Color.LightYellow, Color.White, 90)
+        кисть_градиента = New Drawing2D.LinearGradientBrush(Площадь_таблички, Color.LightYellow, Color.White, 90)
 
 
-        Гр.FillRectangle(перо_Цвет1, X, Y, расчет_ширины_таблички, 15)
+        Гр.FillRectangle(кисть_градиента, X, Y, расчет_ширины_таблички, 15)
         Гр.DrawRectangle(Pens.Brown, X, Y, расчет_ширины_таблички, 15)
-        Гр.DrawString(Номер & "." & Название, шрифт_СИТИ, Brushes.Black, X + 2, Y)
-        перо_Цвет1.Dispose()
-        шрифт_СИТИ.Dispose()
+        Гр.DrawString(Номер & "." & Название, шрифт_таблички, Brushes.Black, X + 2, Y)
+        кисть_градиента.Dispose()
+        шрифт_таблички.Dispose()
     End Sub
     'процедура табличка точки пометка точки и полоса подхода
     Public Sub Табличка_Подпись_точки(ByVal Гр As System.Drawing.Graphics, ByVal Название As String, ByVal X As Decimal, ByVal Y As Decimal)
 
         'создание переменных
-        Dim точка_приложения_текста As Point
         Dim расчет_ширины_таблички As Integer
         Dim расчет_высоты_таблички As Integer
-        Dim High As Integer
+        Dim Половина_ширины As Integer
 
         'задание шрифта 
-        Dim шрифт_СИТИ As Font
-        шрифт_СИТИ = New Font("Courier", 9, FontStyle.Regular)
+        Dim шрифт_таблички As Font
+        шрифт_таблички = New Font("Courier", 9, FontStyle.Regular)
         'определение ширины и высоты таблички
         расчет_ширины_таблички = Len(Trim(Название)) * 9 + 4
-        ' The box allows 9 px per character plus 4. For example, "5.TOD" gives 49 px, and High
-        ' becomes 24 because 24.5 rounds to even, which centres the box over X.
-        High = расчет_ширины_таблички / 2
+        ' The box allows 9 px per character plus 4. For example, "5.TOD" gives 49 px, and
+        ' Половина_ширины becomes 24 because 24.5 rounds to even, which centres the box over X.
+        Половина_ширины = расчет_ширины_таблички / 2
         расчет_высоты_таблички = 25
 
-        X = X - High
+        X = X - Половина_ширины
         ' The box top is 25 px above the point and the box is 15 px high, so its bottom sits 10 px
         ' above the marker centre, 6 px clear of the 8 px marker.
         Y = Y - расчет_высоты_таблички
         'задание начального цвета перо для градиента формы
-        Dim перо_Цвет1 As System.Drawing.Drawing2D.LinearGradientBrush
+        Dim кисть_градиента As System.Drawing.Drawing2D.LinearGradientBrush
         'задание размеров перу
         Dim Площадь_таблички As Rectangle
         Площадь_таблички = New Rectangle(90, 45, 50, 20)
         'определение цвета пера с изменением цвета по гризонтали
-        перо_Цвет1 = New Drawing2D.LinearGradientBrush(Площадь_таблички, Color.LightYellow, Color.White, 90)
+        кисть_градиента = New Drawing2D.LinearGradientBrush(Площадь_таблички, Color.LightYellow, Color.White, 90)
 
 
-        Гр.FillRectangle(перо_Цвет1, X, Y, расчет_ширины_таблички, 15)
+        Гр.FillRectangle(кисть_градиента, X, Y, расчет_ширины_таблички, 15)
         Гр.DrawRectangle(Pens.Brown, X, Y, расчет_ширины_таблички, 15)
-        Гр.DrawString(Название, шрифт_СИТИ, Brushes.Black, X + 2, Y)
-        перо_Цвет1.Dispose()
-        шрифт_СИТИ.Dispose()
+        Гр.DrawString(Название, шрифт_таблички, Brushes.Black, X + 2, Y)
+        кисть_градиента.Dispose()
+        шрифт_таблички.Dispose()
     End Sub
 
 End Class
