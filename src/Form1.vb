@@ -9,8 +9,8 @@ Partial Public Class Form1
     ''' their own mouse events.
     ''' </summary>
     Private Sub Form1_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseDown
-        a = MousePosition.X - Me.Location.X
-        b = MousePosition.Y - Me.Location.Y
+        Захват_X = MousePosition.X - Me.Location.X
+        Захват_Y = MousePosition.Y - Me.Location.Y
     End Sub
 
     Private Sub Form1_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseMove
@@ -21,8 +21,8 @@ Partial Public Class Form1
             ' Subtracting the offset saved on MouseDown keeps the grabbed point under the cursor.
             ' For example, if the cursor moves to (520, 310) with an offset of 50 and 20, the form
             ' goes to (470, 290). Without this step the top-left corner would jump to the cursor.
-            newPoint.X = newPoint.X - a
-            newPoint.Y = newPoint.Y - b
+            newPoint.X = newPoint.X - Захват_X
+            newPoint.Y = newPoint.Y - Захват_Y
             ' The form is repositioned on every move event, so it follows the cursor continuously
             ' rather than only when the button is released.
             Me.Location = newPoint

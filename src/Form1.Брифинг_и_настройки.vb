@@ -9,25 +9,25 @@ Partial Public Class Form1
     ''' "-" raise the following letter. For example, "NEW YORK/KENNEDY" becomes "New York/Kennedy".
     ''' </summary>
     Public Function Избавляемся_от_регистра(ByVal строка As String) As String
-        Dim первый_символ As String = LCase(строка)
+        Dim результат As String = LCase(строка)
         Dim первая_буква As String = GetChar(строка, 1)
         ' Positions come from the original string and are used on the lower-cased copy, which has
         ' the same length.
         If InStr(строка, "/") Then
-            Dim первый_символ_после_дефиса As String = GetChar(первый_символ, InStr(строка, "/") + 1)
-            первый_символ = первый_символ.Replace("/" & первый_символ_после_дефиса, "/" & UCase(первый_символ_после_дефиса))
+            Dim первый_символ_после_косой As String = GetChar(результат, InStr(строка, "/") + 1)
+            результат = результат.Replace("/" & первый_символ_после_косой, "/" & UCase(первый_символ_после_косой))
         End If
         If (InStr(строка, " ") <> 0) And (InStr(строка, " ") < Len(строка)) Then
-            Dim первый_символ_после_пробела As String = GetChar(первый_символ, InStr(строка, " ") + 1)
-            первый_символ = первый_символ.Replace(" " & первый_символ_после_пробела, " " & UCase(первый_символ_после_пробела))
+            Dim первый_символ_после_пробела As String = GetChar(результат, InStr(строка, " ") + 1)
+            результат = результат.Replace(" " & первый_символ_после_пробела, " " & UCase(первый_символ_после_пробела))
         End If
         If InStr(строка, "-") Then
-            Dim первый_символ_после_дефиса As String = GetChar(первый_символ, InStr(строка, "-") + 1)
-            первый_символ = первый_символ.Replace("-" & первый_символ_после_дефиса, "-" & UCase(первый_символ_после_дефиса))
+            Dim первый_символ_после_дефиса As String = GetChar(результат, InStr(строка, "-") + 1)
+            результат = результат.Replace("-" & первый_символ_после_дефиса, "-" & UCase(первый_символ_после_дефиса))
         End If
-        первый_символ = первый_символ.Remove(0, 1)
-        первый_символ = первая_буква + первый_символ
-        Return первый_символ
+        результат = результат.Remove(0, 1)
+        результат = первая_буква + результат
+        Return результат
     End Function
 
     Public Sub Создаем_Html()
@@ -180,10 +180,9 @@ p  {text-align=justify;}
         SwBrief.WriteLine("<td><strong>Length, m</strong></td>")
         SwBrief.WriteLine("</tr>")
 
-        Эшелон_слишком_мал = False
-        ' These locals hide the form fields a and b inside this method. a is the last leg in km,
-        ' and b is the last two legs together. With only two waypoints, b equals a. At least two
-        ' waypoints must be loaded, because index wp - 2 is read here.
+        Подходы_не_рассчитываются = False
+        ' a is the last leg in km, and b is the last two legs together. With only two waypoints, b
+        ' equals a. At least two waypoints must be loaded, because index wp - 2 is read here.
         Dim a As Integer = Дистанция(Waypoint_широта(wp - 2), Waypoint_долгота(wp - 2), Waypoint_широта(wp - 1), Waypoint_долгота(wp - 1))
         Dim b As Integer = a
         If wp > 2 Then
@@ -203,42 +202,42 @@ p  {text-align=justify;}
             SwBrief.WriteLine("</tr>")
         Next
         SwBrief.WriteLine("</table>")
-        ' Номер forms the runway image file name. It is advanced after use, so each briefing
-        ' refers to a new number.
-        SwBrief.WriteLine("</td><td style=""border-collapse: none; border: 0;""> <img src=""" & (Appfolder) & "\Runways" & (Номер) & ".png""></td>")
+        ' Номер_картинки_полос forms the runway image file name. It is advanced after use, so each
+        ' briefing refers to a new number.
+        SwBrief.WriteLine("</td><td style=""border-collapse: none; border: 0;""> <img src=""" & Appfolder & "\Runways" & Номер_картинки_полос & ".png""></td>")
         SwBrief.WriteLine("</tr>")
         SwBrief.WriteLine("</table>")
-        Номер = Номер + 1
+        Номер_картинки_полос = Номер_картинки_полос + 1
 
-        Читаем_PPT_NDB()
+        Читаем_PTT_NDB()
 
         ' Any one reason is enough to print the heading once. Each reason that applies is then
         ' listed. The limits are a last leg under 70 km, a last-two-legs total under 180 km, more
         ' than 9 waypoints, or a cruise level below 30000 ft.
         If (a < 70) Or (b < 180) Or (wp > 9) Or (CruisingAlt < 30000) Then SwBrief.WriteLine("<br><br><b>The approaches were not calculated for the following reason:</b>")
         If CruisingAlt < 30000 Then
-            Эшелон_слишком_мал = True
+            Подходы_не_рассчитываются = True
             SwBrief.WriteLine("<br>Flight level below 30,000 feet.")
         End If
         If wp > 9 Then
-            Эшелон_слишком_мал = True
+            Подходы_не_рассчитываются = True
             SwBrief.WriteLine("<br>Number of WPs more than 9.")
         End If
 
         If a < 70 Then
-            Эшелон_слишком_мал = True
+            Подходы_не_рассчитываются = True
             SwBrief.WriteLine("<br>Way point <font color = red><b>" & """" & Waypoint(wp - 2) & """" & "</b></font> is too close to the destination airport. For approaches to be calculated, this point must be removed.")
         End If
 
         If b < 180 Then
-            Эшелон_слишком_мал = True
+            Подходы_не_рассчитываются = True
             SwBrief.WriteLine("<br>Way point <font color = red><b>" & """" & Waypoint(Math.Max(wp - 3, 0)) & """" & "</b></font> is too close to the destination airport. For approaches to be calculated, this point must be removed.")
         End If
         ' The briefing is closed before the approaches are built, so nothing from
         ' Построение_подхода goes into this stream.
         SwBrief.Close()
 
-        If Not Эшелон_слишком_мал Then
+        If Not Подходы_не_рассчитываются Then
             For j = 1 To количество_полос - 1
                 Построение_подхода(j, j)
             Next
@@ -437,7 +436,7 @@ Module Module1
     ''' This is the counter for runway image names. It persists between briefings while the program
     ''' runs.
     ''' </summary>
-    Public Номер As Integer = 0
+    Public Номер_картинки_полос As Integer = 0
     Public V1 As String = "0"
     Public Vr As Integer = 0
     Public V2 As Integer = 0

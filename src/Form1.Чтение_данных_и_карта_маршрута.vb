@@ -6,7 +6,7 @@ Partial Public Class Form1
     Sub Читаем_план_полета() 'читаем индентификаторы из загруженного файла в мемо-текст
 
         Dim Линия_из_Файла As String
-        Dim Линия_Массив(), Широта_Массив(), Долгота_Массив() As String
+        Dim Линия_Массив(), Широта_Массив() As String
 
         ' If the file is missing, the parsing below still runs on whatever the fields held before.
         ' wp is not reset, so a second call appends after the earlier waypoints.
@@ -61,10 +61,10 @@ Partial Public Class Form1
         Направление_полета = Курс_на_точку(Departure_широта, Departure_долгота, Destination_широта, Destination_долгота)
 
     End Sub
-    Sub Читаем_PPT_NDB()
-        Dim Файл_PPT_NDB As String = Appfolder & "\PTT_NDB.dat"
-        If IO.File.Exists(Файл_PPT_NDB) Then
-            Using SR As New IO.StreamReader(Файл_PPT_NDB)
+    Sub Читаем_PTT_NDB()
+        Dim Файл_PTT_NDB As String = Appfolder & "\PTT_NDB.dat"
+        If IO.File.Exists(Файл_PTT_NDB) Then
+            Using SR As New IO.StreamReader(Файл_PTT_NDB)
             Dim строка As String
             Dim Массив() As String
             Количество_NDB = 0
@@ -150,7 +150,7 @@ Partial Public Class Form1
         Dim WPs As Integer
         Dim Bitmap_точки As Bitmap
         Dim Graphic As Graphics
-        Dim Halfpipe_точки As Pen
+        Dim Перо_линий As Pen
 
         For WPs = LfirstWP To wp - 1
             Точка_долгота_относительная = град_мин_сек_в_дес_дробь(Waypoint_долгота(WPs)) - град_мин_сек_в_дес_дробь(Waypoint_долгота(0))
@@ -188,7 +188,7 @@ Partial Public Class Form1
         Bitmap_точки = New Bitmap(512, CInt(Дельта_широта_точек * Масштабирующий_коэф + 80)) 'Не забываем про небольшой отступ, чтобы точки наши не обрезались
         Graphic = Graphics.FromImage(Bitmap_точки)
         Graphic.DrawRectangle(Pens.Black, 0, 0, 511, Дельта_широта_точек * Масштабирующий_коэф + 79) 'черная рамка
-        Halfpipe_точки = New Pen(Color.Blue, 2)
+        Перо_линий = New Pen(Color.Blue, 2)
         Dim счетчик_линий As Integer
         'теперь связующие линии
         For счетчик_линий = 0 To wp - 1
@@ -208,7 +208,7 @@ Partial Public Class Form1
                 Точка_долгота_относительная_следующая = Минимум_горизонтально + Точка_долгота_относительная_следующая * Масштабирующий_коэф
                 Точка_широта_относительная_следующая = Минимум_вертикально - (град_мин_сек_в_дес_дробь(Waypoint_широта(счетчик_линий)) - град_мин_сек_в_дес_дробь(Waypoint_широта(0))) * Масштабирующий_коэф
                 'Связующие линии Графика
-                Graphic.DrawLine(Halfpipe_точки, Точка_долгота_относительная, Точка_широта_относительная, Точка_долгота_относительная_следующая, Точка_широта_относительная_следующая)
+                Graphic.DrawLine(Перо_линий, Точка_долгота_относительная, Точка_широта_относительная, Точка_долгота_относительная_следующая, Точка_широта_относительная_следующая)
             End If
         Next
         'точки типа VOR-DME
@@ -228,21 +228,20 @@ Partial Public Class Form1
         Next
         ' The file name is the same every run, so the previous map is replaced.
         Bitmap_точки.Save((Appfolder & "\0.png").Replace("\"c, IO.Path.DirectorySeparatorChar))
-        Halfpipe_точки.Dispose()
+        Перо_линий.Dispose()
         Graphic.Dispose()
         Bitmap_точки.Dispose()
     End Sub
     Sub Создание_картинки_полосы_на_компасе()
         Dim Graphic As Graphics
-        Dim РамкаРамка As Bitmap
+        Dim Картинка_полос As Bitmap
         Dim Компас As Bitmap
         Dim Рамка_Взлетной_Полосы As Bitmap
         Dim Указатель_Орентации As Bitmap
-        ' This local Integer hides the field array курс_полосы() within this method.
-        Dim курс_полосы As Integer
+        Dim угол_полосы As Integer
 
-        РамкаРамка = New Bitmap(218, 218)
-        Graphic = Graphics.FromImage(РамкаРамка)
+        Картинка_полос = New Bitmap(218, 218)
+        Graphic = Graphics.FromImage(Картинка_полос)
         Компас = New Bitmap(My.Resources.Compas)
         Рамка_Взлетной_Полосы = New Bitmap(My.Resources.Runway)
         Указатель_Орентации = New Bitmap(My.Resources.Center)
@@ -251,12 +250,11 @@ Partial Public Class Form1
         Graphic.DrawImage(Компас, 0, 0)
         ' Runways rotate about the compass centre, 109 being half of the 218 pixel canvas.
         Graphic.TranslateTransform(109, 109)
-        курс_полосы = 34
         Dim счетчик_полос As Integer
 
         For счетчик_полос = 1 To количество_полос - 1
-            курс_полосы = Val(номер_полосы(счетчик_полос)) * 10 - 90 + 180
-            Graphic.RotateTransform(курс_полосы)
+            угол_полосы = Val(номер_полосы(счетчик_полос)) * 10 - 90 + 180
+            Graphic.RotateTransform(угол_полосы)
             Graphic.DrawImage(Рамка_Взлетной_Полосы, 0, 0)
             ' Mirroring the y axis after the rotation draws a second copy reflected across the
             ' runway line. The two ScaleTransform calls and the final negative rotation cancel
@@ -264,18 +262,18 @@ Partial Public Class Form1
             Graphic.ScaleTransform(1, -1)
             Graphic.DrawImage(Рамка_Взлетной_Полосы, 0, 0)
             Graphic.ScaleTransform(1, -1)
-            Graphic.RotateTransform(-курс_полосы)
+            Graphic.RotateTransform(-угол_полосы)
         Next
         ' Moves the origin 11 px up and left of the centre, which centres the pointer only if its
         ' image is 22 by 22 pixels.
         Graphic.TranslateTransform(-11, -11)
         Graphic.DrawImage(Указатель_Орентации, 0, 0)
-        РамкаРамка.Save((Appfolder & "\Runways" & Номер & ".png").Replace("\"c, IO.Path.DirectorySeparatorChar))
+        Картинка_полос.Save((Appfolder & "\Runways" & Номер_картинки_полос & ".png").Replace("\"c, IO.Path.DirectorySeparatorChar))
         Graphic.Dispose()
         Компас.Dispose()
         Рамка_Взлетной_Полосы.Dispose()
         Указатель_Орентации.Dispose()
-        РамкаРамка.Dispose()
+        Картинка_полос.Dispose()
     End Sub
 
 End Class

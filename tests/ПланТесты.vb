@@ -67,7 +67,7 @@ Public Class ПланТесты
         Assert.Equal({"1 N5558.4 E03724.9", "2 N5646.1 E03606.2", "3 N5756.2 E03401.8", "4 N5904.1 E03149.1", "5 N5948.0 E03015.8"},
                      File.ReadAllLines(Сим & "Civa\ADEU\MAIN_PLAN.AWC"))
         Assert.Equal("9 N5948.0 E03015.8", File.ReadAllLines(Сим & "Civa\ADEU\APPROACH_10L.AWC").Last())
-        For Each Картинка In {"0.png", "Runways" & (Номер - 1) & ".png", "1.png", "4.png"}
+        For Each Картинка In {"0.png", "Runways" & (Номер_картинки_полос - 1) & ".png", "1.png", "4.png"}
             Assert.True(File.Exists(Appfolder & "\" & Картинка), Картинка)
         Next
     End Sub
